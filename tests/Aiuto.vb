@@ -4,27 +4,50 @@
 ''' Aiuti dei test: il programma gira nella cartella dei test (Application.StartupPath).
 ''' </summary>
 Module Aiuto
+    ' Un solo thread STA per tutti i test, come il programma: in Mono i timer di Windows Forms
+    ' non scattano più in un thread nuovo dopo che un altro thread ha elaborato messaggi ed è finito.
+    Private coda As New Collections.Concurrent.BlockingCollection(Of Action)
+    Private interfaccia As Threading.Thread
+
     ''' <summary>
-    ''' Esegue il test in un thread STA nuovo, come il programma: i form predefiniti sono nuovi a ogni test.
+    ''' Esegue il test nel thread dell'interfaccia, con icona e timer del modulo nuovi; alla fine
+    ''' chiude i form aperti, così i form predefiniti (My.Forms) tornano nuovi.
     ''' </summary>
     Sub SuThread(ByVal corpo As Action)
+        If interfaccia Is Nothing Then
+            interfaccia = New Threading.Thread(Sub()
+                                                   For Each a As Action In coda.GetConsumingEnumerable()
+                                                       a()
+                                                   Next
+                                               End Sub)
+            interfaccia.IsBackground = True
+            interfaccia.SetApartmentState(Threading.ApartmentState.STA)
+            interfaccia.Start()
+        End If
         Dim errore As Exception = Nothing
-        Dim t As New Threading.Thread(Sub()
-                                          Try
-                                              PreparaTimer()
-                                              corpo()
-                                          Catch ex As Exception
-                                              errore = ex
-                                          End Try
-                                      End Sub)
-        t.SetApartmentState(Threading.ApartmentState.STA)
-        t.Start()
-        t.Join()
+        Dim fatto As New Threading.ManualResetEvent(False)
+        coda.Add(Sub()
+                     Try
+                         PreparaTimer()
+                         corpo()
+                     Catch ex As Exception
+                         errore = ex
+                     End Try
+                     For Each t As Timer In {Timer11, Timer12, Timer13, Timer14, Timer15, Timer16}
+                         t.Stop()
+                     Next
+                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                         f.Dispose()
+                     Next
+                     fatto.Set()
+                 End Sub)
+        fatto.WaitOne()
         If errore IsNot Nothing Then Throw New Exception(errore.ToString)
     End Sub
 
-    ' I timer del modulo, come li crea Sub Main.
+    ' L'icona e i timer del modulo, come li crea Sub Main.
     Private Sub PreparaTimer()
+        nfiIcona = New NotifyIcon
         Timer11 = New Timer With {.Interval = 1000}
         Timer12 = New Timer With {.Interval = 2000}
         Timer13 = New Timer With {.Interval = 60000}
