@@ -660,7 +660,7 @@ Module Module1
     Private Sub Timer14_Tick(ByVal sender As Object, _
          ByVal e As System.EventArgs) Handles Timer14.Tick
         ' Checks run in priority order: the watched process first, then lost connection, then
-        ' download folder. Only one kind is served per tick. Each finished watch restarts Timer13
+        ' download folder. Only one kind is served per tick. Each finished watch restarts Timer13, when the schedule is active,
         ' and stops this timer.
         Dim pr As Process()
         If ProcessoEsaminato <> "" Then
@@ -684,7 +684,7 @@ Module Module1
                         Form10.Label2.Text = "Spegnimento"
                         Form10.TextBox3.Text = ""
                 End Select
-                Timer13.Start()
+                If attivata Then Timer13.Start()
                 Timer14.Stop()
                 ProcessoEsaminato = ""
                 Exit Sub
@@ -706,7 +706,7 @@ Module Module1
                                 Form10.Label2.Text = "Spegnimento"
                                 Form10.TextBox3.Text = ""
                         End Select
-                        Timer13.Start()
+                        If attivata Then Timer13.Start()
                         Timer14.Stop()
                         ProcessoEsaminato = ""
                     Else
@@ -735,7 +735,7 @@ Module Module1
                             Form10.Label2.Text = "Spegnimento"
                             Form10.TextBox3.Text = ""
                     End Select
-                    Timer13.Start()
+                    If attivata Then Timer13.Start()
                     Timer14.Stop()
                     ConnPersa = False
                 End If
@@ -760,7 +760,7 @@ Module Module1
                                     Form10.Label2.Text = "Spegnimento"
                                     Form10.TextBox3.Text = ""
                             End Select
-                            Timer13.Start()
+                            If attivata Then Timer13.Start()
                             Timer14.Stop()
                             download = False
                         Else

@@ -22,14 +22,13 @@ Module NumericBox
                          , Optional ByVal ShowError As Boolean = True)
 
         Dim tag As New NumericBox.stTxtNum
-        ' Handlers are attached only the first time a Name is seen; later calls just replace its
-        ' options.
+        ' The options are stored once per Name; the handlers go on every control, so a form
+        ' opened again, or another form's box with the same Name, is checked too.
         If dic.TryGetValue(sender.Name, tag) = False Then
             dic.Add(sender.Name, tag)
-
-            AddHandler sender.KeyDown, AddressOf KeyDown
-            AddHandler sender.Validating, AddressOf Validating
         End If
+        AddHandler sender.KeyDown, AddressOf KeyDown
+        AddHandler sender.Validating, AddressOf Validating
         tag.isDecimal = isDecimal
         tag.DefaultValue = defaultValue
 

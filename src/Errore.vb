@@ -1,0 +1,3 @@
+Public Class Errore
+
+End Class
