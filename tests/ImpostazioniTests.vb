@@ -9,7 +9,7 @@ Public Class ImpostazioniTests
                      Esegui("INSERT INTO ByteInternet VALUES (date(@p0), 100, 200, 300)", convertidata(Today.AddDays(-3)))
                      Esegui("INSERT INTO ByteInternet VALUES (date(@p0), 1, 2, 3)", convertidata(Today.AddDays(-7)))
                      arrivati = 0 : inviati = 0 : totale = 0
-                     Dim f1 As New Form1
+                     Dim f1 As Form1 = My.Forms.Form1
                      f1.Show()
                      f1.Button1.PerformClick()
                      Dim f2 As Form2 = Application.OpenForms("Form2")
@@ -31,7 +31,7 @@ Public Class ImpostazioniTests
         SuThread(Sub()
                      Esegui("DELETE FROM AllarmiConnessione")
                      Dim prima As Integer = Richieste().Length
-                     Dim f1 As New Form1
+                     Dim f1 As Form1 = My.Forms.Form1
                      f1.Show()
                      f1.Button2.PerformClick()
                      Dim f3 As Form3 = Application.OpenForms("Form3")
@@ -61,7 +61,7 @@ Public Class ImpostazioniTests
         SuThread(Sub()
                      Esegui("DELETE FROM Risvegli")
                      attivata = True
-                     Dim f1 As New Form1
+                     Dim f1 As Form1 = My.Forms.Form1
                      f1.Show()
                      f1.Button3.PerformClick()
                      Dim f5 As Form5 = Application.OpenForms("Form5")
