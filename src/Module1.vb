@@ -660,8 +660,8 @@ Module Module1
     Private Sub Timer14_Tick(ByVal sender As Object, _
          ByVal e As System.EventArgs) Handles Timer14.Tick
         ' Checks run in priority order: the watched process first, then lost connection, then
-        ' download folder. Only one kind is served per tick. Each finished watch restarts Timer13, when the schedule is active,
-        ' and stops this timer.
+        ' download folder. Only one kind is served per tick. Each finished watch restarts Timer13
+        ' when the schedule is active, and stops this timer.
         Dim pr As Process()
         If ProcessoEsaminato <> "" Then
             pr = Process.GetProcessesByName(ProcessoEsaminato)
