@@ -74,18 +74,12 @@ int CreateWaitableTimerA(int attributes, int manualReset, const char *name)
     return h + 1;
 }
 
-/* kernel32: negative due time is relative, positive is a FILETIME; both in 100 ns. */
+/* kernel32: the due time is relative (negative), in 100 ns, as modTimer always passes it. */
 int SetWaitableTimer(int h, const FILETIME *due, int period, int pfn, int arg, int resume)
 {
     Timer *t = &timers[h - 1];
     long long v = (long long)((unsigned long long)due->high << 32 | due->low);
-    struct timespec r;
-    if (v < 0) {
-        t->due = now_ms() - v / 10000;
-    } else {
-        clock_gettime(CLOCK_REALTIME, &r);
-        t->due = now_ms() + (v - 116444736000000000LL) / 10000 - (r.tv_sec * 1000LL + r.tv_nsec / 1000000);
-    }
+    t->due = now_ms() - v / 10000;
     t->armed = 1;
     t->signalled = 0;
     return 1;
