@@ -47,6 +47,10 @@ Public Class Form1
             Label13.ForeColor = Color.Green
             Label13.Text = "Attivata"
         End If
+        If download Then
+            Label14.ForeColor = Color.Green
+            Label14.Text = "Attivata"
+        End If
         If attivata Then
             Label10.Visible = True
         Else
@@ -268,20 +272,20 @@ Public Class Form1
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        ' Each toggle saves the new value to monitor.txt so that Form1_Load restores it at the
-        ' next start.
-        If monitor = False Then
+        ' Each toggle saves the state of the box to monitor.txt so that Form1_Load restores it at
+        ' the next start; switching the monitor on starts the counter loop again.
+        If CheckBox2.Checked Then
             Dim SW As New StreamWriter(Application.StartupPath & "\monitor.txt")
             SW.WriteLine("True")
             SW.Close()
             monitor = True
             mona = True
-            Timer11.Start()
         Else
             Dim SW1 As New StreamWriter(Application.StartupPath & "\monitor.txt")
             SW1.WriteLine("False")
             SW1.Close()
             monitor = False
+            Timer11.Start()
         End If
         ' This keeps Timer1 in step with the value just saved.
         If monitor = False Then

@@ -35,6 +35,9 @@ Public Class ControlloTests
                      My.Forms.Form12.ComboBox1.SelectedItem = "Spegnimento"
                      My.Forms.Form12.Button1.PerformClick()
                      Assert.Equal("Attivata", My.Forms.Form1.Label14.Text)
+                     My.Forms.Form1.Close()
+                     My.Forms.Form1.Show()
+                     Assert.Equal("Attivata", My.Forms.Form1.Label14.Text)
                      Timer14.Interval = 100
                      Assert.True(Attendi(Function() Not Timer14.Enabled))
                      Assert.Equal(16S, iDownload)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Gli editor delle tabelle (Form2, Form3, Form5): quello che salvano lo usa il codice del modulo.
+''' Gli editor delle tabelle (Form2, Form3, Form5) e il monitor di Form1: quello che salvano lo usa il codice del modulo.
 ''' </summary>
 Public Class ImpostazioniTests
     <Fact>
@@ -76,5 +76,23 @@ Public Class ImpostazioniTests
                      f5.Close()
                      f1.Close()
                  End Sub)
+    End Sub
+
+    <Fact>
+    Sub IlMonitorSpentoRestaSalvatoERiaccesoRiprendeIlConteggio()
+        Dim file As String = Application.StartupPath & "/monitor.txt"
+        IO.File.WriteAllText(file, "True")
+        SuThread(Sub()
+                     Dim f1 As Form1 = My.Forms.Form1
+                     f1.Show()
+                     Assert.True(f1.CheckBox2.Checked)
+                     Assert.False(Timer11.Enabled)
+                     Assert.Equal("True", IO.File.ReadAllText(file).Trim())
+                     f1.CheckBox2.Checked = False
+                     Assert.Equal("False", IO.File.ReadAllText(file).Trim())
+                     Assert.True(Timer11.Enabled)
+                     f1.Close()
+                 End Sub)
+        IO.File.Delete(file)
     End Sub
 End Class
