@@ -158,7 +158,11 @@ Public Class Form1
             commando = "UPDATE Stato SET situazione = 'Disattivata' WHERE ID = 1"
         End If
         cmd = New SQLiteCommand(commando, myconnection)
-        Dim retval As Integer = cmd.ExecuteNonQuery()
+        Try
+            Dim retval As Integer = cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox("errore " & ex.Message)
+        End Try
         myconnection.Close()
         èAttivata()
     End Sub
@@ -197,6 +201,7 @@ Public Class Form1
 
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         If MsgBox("I dati inseriti in precedenza verranno cancellati e verranno ripristinate le pianificazioni predefinite, confermi l'operazione?", MsgBoxStyle.YesNo) = vbYes Then
+            Dim myconnection As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
             Try
                 Dim comando As String
 
@@ -205,7 +210,6 @@ Public Class Form1
                 ' All three tables are emptied before any insert, so the result is exactly the
                 ' default schedule and never a merge with older rows. The ID 1 row in Inattivita
                 ' is written again with 'mai' for both values.
-                Dim myconnection As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
                 myconnection.Open()
                 Dim cmd As Object = New SQLiteCommand(comando, myconnection)
                 Dim retval As Integer = cmd.ExecuteNonQuery()
@@ -252,6 +256,7 @@ Public Class Form1
                 Next a
                 myconnection.Close()
             Catch ex As Exception
+                myconnection.Close()
                 MsgBox("errore " & ex.Message)
             End Try
         End If

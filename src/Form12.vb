@@ -10,6 +10,11 @@ Public Class Form12
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' Timer14 measures the folder on every tick and would throw without one.
+        If Not IO.Directory.Exists(TextBox1.Text) Then
+            MsgBox("Cartella non valida")
+            Exit Sub
+        End If
         Percorso = TextBox1.Text
         AzioneDown = ComboBox1.Text
         TempoDown = Val(TextBox2.Text)

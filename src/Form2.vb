@@ -11,6 +11,11 @@ Public Class Form2
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' AggiornaTot moves the start in steps of this length, so a period under one day never ends.
+        If Val(TextBox1.Text) < 1 Then
+            MsgBox("Valore non valido")
+            Exit Sub
+        End If
         Dim con As New Data.SQLite.SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
         Dim cmd As New Data.SQLite.SQLiteCommand("UPDATE Impostazioni SET DataInizio = date(@data), Giorni = @giorni", con)
         cmd.Parameters.AddWithValue("@data", convertidata(DateTimePicker1.Value))

@@ -228,8 +228,8 @@ Module Module1
     End Sub
 
     Public Sub aggiorna()
+        Dim con As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
         Try
-            Dim con As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
             Dim sql As String = "SELECT * FROM ByteInternet WHERE Data = date(@data)"
             Dim da As New SQLiteDataAdapter(sql, con)
             ' ByteInternet has one row per day, keyed on a zero-padded "yyyy-MM-dd" string that
@@ -261,7 +261,11 @@ Module Module1
                 con.Close()
             End If
         Catch ex As Exception
+            con.Close()
+            ' The one-second loop waits while the message is open, so no new box piles up.
+            Timer11.Stop()
             MsgBox(ex.Message)
+            Timer11.Start()
         End Try
     End Sub
 
@@ -427,6 +431,7 @@ Module Module1
                             Dim stats = i.GetIPv4Statistics()
                             giàArrivati = (stats.BytesReceived \ 1024)
                             giàInviati = (stats.BytesSent \ 1024)
+                            Exit For
                         End If
                     End If
                 Next
@@ -469,12 +474,15 @@ Module Module1
                 Application.Run()
             End If
         Catch ex As Exception
-            Timer11.Stop()
-            Timer12.Stop()
-            Timer13.Stop()
-            Timer14.Stop()
-            Timer15.Stop()
-            Timer16.Stop()
+            ' The timers exist only once the trial check and the baseline have passed.
+            If Timer11 IsNot Nothing Then
+                Timer11.Stop()
+                Timer12.Stop()
+                Timer13.Stop()
+                Timer14.Stop()
+                Timer15.Stop()
+                Timer16.Stop()
+            End If
             MsgBox(ex.ToString)
         End Try
     End Sub
@@ -595,6 +603,8 @@ Module Module1
                 Dim MyRow As Integer
                 MyRow = cmd.ExecuteNonQuery
                 con2.Close()
+                ' The period sums now take in yesterday, and the period may roll over.
+                AggiornaTot()
                 prArr = 0
                 prInv = 0
                 prTot = 0
@@ -610,6 +620,7 @@ Module Module1
                                 Dim stats = i.GetIPv4Statistics()
                                 giàArrivati = (stats.BytesReceived \ 1024)
                                 giàInviati = (stats.BytesSent \ 1024)
+                                Exit For
                             End If
                         End If
                     Next
@@ -640,8 +651,8 @@ Module Module1
             TicksSinceLastInput = (Environment.TickCount - lii.dwTime) / 1000
 
         Catch ex As Exception
-            MsgBox(ex.Message)
             Timer11.Stop()
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -847,11 +858,11 @@ Module Module1
                     ' Standby only. With no scheduled action left today, sleep until the next wake
                     ' time. Otherwise wake 2 minutes before the action unless a wake time comes
                     ' sooner. For example, an action in 20 minutes and a wake time in 30 gives
-                    ' Standby(18).
+                    ' Standby(18). CalcoloRisveglio's 0 (no wake time) is never the sooner one.
                     If (CInt(Inattività.Tables(0).Rows(0).Item(1)) * 60 <= TicksSinceLastInput) Then
                         If (oraMin = "") Then
                             Standby(CalcoloRisveglio())
-                        ElseIf (CalcoloRisveglio() <= (minutiMin - 2)) Then
+                        ElseIf (CalcoloRisveglio() > 0) And (CalcoloRisveglio() <= (minutiMin - 2)) Then
                             'se è lo stesso giorno e meno di due minuti entro in standby, tanto mi ripristino subito
                             Standby(CalcoloRisveglio())
                         Else
@@ -865,10 +876,10 @@ Module Module1
                     ' hibernate and standby limits, a plain standby is enough. Otherwise sleep for
                     ' the gap minus 2 and set HiberDopoStand, so the first tick after resume
                     ' hibernates. For example, limits of 10 and 40 with a wake time in 90 minutes
-                    ' gives Standby(28).
+                    ' gives Standby(28). With no wake time (0) the standby is followed by hibernate.
                     If (CInt(Inattività.Tables(0).Rows(0).Item(1)) * 60 <= TicksSinceLastInput) Then
                         'sono passati tutti i minimi per andare in standby
-                        If CalcoloRisveglio() < CInt(Inattività.Tables(0).Rows(0).Item(2)) - CInt(Inattività.Tables(0).Rows(0).Item(1)) Then
+                        If CalcoloRisveglio() > 0 And CalcoloRisveglio() < CInt(Inattività.Tables(0).Rows(0).Item(2)) - CInt(Inattività.Tables(0).Rows(0).Item(1)) Then
 
                             Standby(CalcoloRisveglio())
                         Else

@@ -108,10 +108,10 @@ Module NumericBox
             ' KeyCode carries no modifiers, so a digit key is accepted whatever the Shift state.
             Case Keys.NumPad0 To Keys.NumPad9, Keys.D0 To Keys.D9
                 e.SuppressKeyPress = False
-            Case Keys.OemMinus, Keys.Oemplus
+            Case Keys.OemMinus, Keys.Oemplus, Keys.Subtract
                
                 ' Plus is always allowed; minus is blocked only when negatives are off.
-                e.SuppressKeyPress = tag.Negative = False And e.KeyCode = Keys.OemMinus
+                e.SuppressKeyPress = tag.Negative = False And e.KeyCode <> Keys.Oemplus
 
                 'decimal point, comma
             Case Keys.Decimal, Keys.Oemcomma, Keys.Separator
@@ -125,7 +125,7 @@ Module NumericBox
             Case Keys.Home, Keys.End, Keys.Left, Keys.Right, Keys.Up, Keys.Down
 
                 'delete, backspace, shift , control , return, Insert
-            Case Keys.Delete, Keys.Back, Keys.Shift, Keys.Control, Keys.Return, Keys.Insert
+            Case Keys.Delete, Keys.Back, Keys.ShiftKey, Keys.ControlKey, Keys.Return, Keys.Insert
 
             Case Else
                 ' suppress any other keyboard hit

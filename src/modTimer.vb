@@ -121,9 +121,12 @@ Module modTimer
         'the system sees it all as value for low value variable.
         FModOfTimeOutPeriod = -HighMultiplier * (lTimeOutPeriod / HighMultiplier - Fix(lTimeOutPeriod / HighMultiplier))
         ' A remainder below the Int32 range would overflow CInt, so add 2^32 and carry one into
-        ' the high part.
+        ' the high part. With no remainder the low part borrows nothing, so the high part takes
+        ' back its -1: 0 s gives a due time of 0 and the timer signals at once.
         If (FModOfTimeOutPeriod < -2147483648.0#) Then
             FModOfTimeOutPeriod = HighMultiplier + FModOfTimeOutPeriod
+            FILE_TIME.dwHighDateTime += 1
+        ElseIf (FModOfTimeOutPeriod = 0) Then
             FILE_TIME.dwHighDateTime += 1
         End If
 

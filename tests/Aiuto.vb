@@ -46,7 +46,7 @@ Module Aiuto
     End Sub
 
     ' L'icona e i timer del modulo, come li crea Sub Main.
-    Private Sub PreparaTimer()
+    Sub PreparaTimer()
         nfiIcona = New NotifyIcon
         Timer11 = New Timer With {.Interval = 1000}
         Timer12 = New Timer With {.Interval = 2000}

@@ -40,12 +40,47 @@ Public Class AvvioTests
     <Fact>
     Sub WaitTornaQuandoScattaIlTimer()
         SuThread(Sub()
+                     ' Zero secondi tornano subito; la riserva chiude un'attesa sbagliata dopo 2 s.
+                     Dim riserva As New Timer With {.Interval = 2000}
+                     AddHandler riserva.Tick, Sub() ControlloTempo = True
                      ControlloTempo = False
                      Dim inizio As Date = Now
+                     riserva.Start()
+                     modTimer.Wait(0)
+                     riserva.Stop()
+                     Assert.InRange((Now - inizio).TotalSeconds, 0, 1)
+                     ControlloTempo = False
+                     inizio = Now
                      modTimer.Wait(3)
                      Dim secondi As Double = (Now - inizio).TotalSeconds
                      Assert.InRange(secondi, 2.9, 6)
                  End Sub)
+    End Sub
+
+    <Fact>
+    Sub SenzaSbTxtLAvvioMostraLErrore()
+        Dim sb As String = Application.StartupPath & "/sb.txt"
+        File.Move(sb, sb & ".tmp")
+        Try
+            SuThread(Sub()
+                         Dim avvisato As Boolean
+                         QuandoAperto(Function(f) f.GetType.Name = "MessageBoxForm",
+                                      Sub(f)
+                                          avvisato = True
+                                          f.Close()
+                                      End Sub)
+                         ' Come all'avvio, i timer non ci sono ancora.
+                         Timer11 = Nothing : Timer12 = Nothing : Timer13 = Nothing : Timer14 = Nothing : Timer15 = Nothing : Timer16 = Nothing
+                         Try
+                             Main()
+                         Finally
+                             PreparaTimer()
+                         End Try
+                         Assert.True(avvisato)
+                     End Sub)
+        Finally
+            File.Move(sb & ".tmp", sb)
+        End Try
     End Sub
 
     <Fact>

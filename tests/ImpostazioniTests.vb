@@ -13,6 +13,13 @@ Public Class ImpostazioniTests
                      f1.Show()
                      f1.Button1.PerformClick()
                      Dim f2 As Form2 = Application.OpenForms("Form2")
+                     ' Un periodo di zero giorni è rifiutato e non cambia le impostazioni (con l'inizio
+                     ' domani il ciclo di AggiornaTot non parte, così senza il controllo il test fallisce).
+                     QuandoAperto(Function(f) f.GetType.Name = "MessageBoxForm", Sub(f) f.Close())
+                     f2.DateTimePicker1.Value = Today.AddDays(1)
+                     f2.TextBox1.Text = "0"
+                     f2.Button1.PerformClick()
+                     Assert.Equal(imp.Rows(0)(2), Tabella("SELECT Giorni FROM Impostazioni").Rows(0)(0))
                      f2.DateTimePicker1.Value = Today.AddDays(-5)
                      f2.TextBox1.Text = "10"
                      f2.Button1.PerformClick()

@@ -35,6 +35,10 @@ Public Class PianificazioneTests
     <Fact>
     Sub InattivitaDiForm7UsataDaTimer13()
         SuThread(Sub()
+                     ' Nessun risveglio e un'azione fra 5 minuti: lo standby finisce 2 minuti prima.
+                     If Now.AddMinutes(5).Date <> Today Then Threading.Thread.Sleep(Today.AddDays(1) - Now)
+                     Esegui("DELETE FROM Risvegli")
+                     Esegui("INSERT INTO Pianifica (Giorno, Ora, Azione) VALUES (@p0, @p1, 'Hibernate')", OggiDomani.Substring(0, 3), Now.AddMinutes(5).ToString("HH.mm"))
                      Attiva("Attivata")
                      My.Forms.Form1.Show()
                      My.Forms.Form1.Button8.PerformClick()
@@ -45,11 +49,22 @@ Public Class PianificazioneTests
                      TicksSinceLastInput = 600
                      Timer13.Interval = 100
                      Dim fatto As Boolean = Attendi(Function() My.Forms.Form10.Label2.Text = "Standby")
+                     Dim modo As String = My.Forms.Form10.TextBox2.Text
+                     Dim minuti As String = My.Forms.Form10.TextBox1.Text
+                     ' Con i due limiti e nessun risveglio, dopo lo standby viene l'hibernate.
+                     Esegui("UPDATE Inattivita SET Hibernate = '20'")
+                     aggSospensioni()
+                     Blocca = False
+                     TicksSinceLastInput = 600
+                     Dim poiHibernate As Boolean = Attendi(Function() My.Forms.Form10.Label2.Text = "Hibernate")
                      Attiva("Disattivata")
                      Esegui("UPDATE Inattivita SET Standby = 'mai', Hibernate = 'mai'")
+                     Esegui("DELETE FROM Pianifica")
                      Blocca = False
                      Assert.True(fatto)
-                     Assert.Equal("1", My.Forms.Form10.TextBox2.Text)
+                     Assert.Equal("1", modo)
+                     Assert.InRange(CInt(minuti), 2, 3)
+                     Assert.True(poiHibernate)
                  End Sub)
     End Sub
 

@@ -35,6 +35,9 @@ Public Class SospensioneTests
         SuThread(Sub()
                      My.Forms.Form1.Show()
                      My.Forms.Form1.Button4.PerformClick()
+                     ' Anche il form riaperto, con un TextBox1 di nome già noto, controlla i minuti.
+                     My.Forms.Form6.Close()
+                     My.Forms.Form1.Button4.PerformClick()
                      Dim f6 As Form6 = My.Forms.Form6
                      f6.TextBox1.Text = "-5"
                      QuandoAperto(Function(f) f.GetType.Name = "MessageBoxForm", Sub(f) f.DialogResult = DialogResult.OK)

@@ -74,7 +74,7 @@ int CreateWaitableTimerA(int attributes, int manualReset, const char *name)
     return h + 1;
 }
 
-/* kernel32: the due time is relative (negative), in 100 ns, as modTimer always passes it. */
+/* kernel32: the due time is relative (negative) or 0 (at once), in 100 ns, as modTimer passes it. */
 int SetWaitableTimer(int h, const FILETIME *due, int period, int pfn, int arg, int resume)
 {
     Timer *t = &timers[h - 1];
