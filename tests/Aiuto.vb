@@ -90,6 +90,13 @@ Module Aiuto
     End Function
 
     ''' <summary>
+    ''' Vero per la finestra di un MsgBox.
+    ''' </summary>
+    Function Messaggio(ByVal f As Form) As Boolean
+        Return f.GetType.Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>
     ''' Appena si apre un form che soddisfa la condizione (anche un dialogo modale o un MsgBox), esegue l'azione.
     ''' </summary>
     Sub QuandoAperto(ByVal condizione As Func(Of Form, Boolean), ByVal azione As Action(Of Form))

@@ -64,7 +64,7 @@ Public Class AvvioTests
         Try
             SuThread(Sub()
                          Dim avvisato As Boolean
-                         QuandoAperto(Function(f) f.GetType.Name = "MessageBoxForm",
+                         QuandoAperto(AddressOf Messaggio,
                                       Sub(f)
                                           avvisato = True
                                           f.Close()

@@ -2,10 +2,6 @@
 ''' Il conteggio del traffico di Timer11: la base delle schede, il cambio di giorno e gli errori.
 ''' </summary>
 Public Class ConteggioTests
-    Private Shared Function Messaggio(ByVal f As Form) As Boolean
-        Return f.GetType.Name = "MessageBoxForm"
-    End Function
-
     ' I contatori di oggi dopo qualche giro del programma; nel frattempo il test non legge, perché
     ' una lettura durante una sua scrittura la farebbe fallire (il database è bloccato).
     Private Shared Function Oggi() As DataRow

@@ -32,7 +32,7 @@ Public Class ControlloTests
                      My.Forms.Form1.Show()
                      My.Forms.Form1.Button11.PerformClick()
                      ' Senza cartella la sorveglianza non parte.
-                     QuandoAperto(Function(f) f.GetType.Name = "MessageBoxForm", Sub(f) f.Close())
+                     QuandoAperto(AddressOf Messaggio, Sub(f) f.Close())
                      My.Forms.Form12.Button1.PerformClick()
                      Assert.False(Timer14.Enabled)
                      My.Forms.Form12.TextBox1.Text = cartella

@@ -15,7 +15,7 @@ Public Class ImpostazioniTests
                      Dim f2 As Form2 = Application.OpenForms("Form2")
                      ' Un periodo di zero giorni è rifiutato e non cambia le impostazioni (con l'inizio
                      ' domani il ciclo di AggiornaTot non parte, così senza il controllo il test fallisce).
-                     QuandoAperto(Function(f) f.GetType.Name = "MessageBoxForm", Sub(f) f.Close())
+                     QuandoAperto(AddressOf Messaggio, Sub(f) f.Close())
                      f2.DateTimePicker1.Value = Today.AddDays(1)
                      f2.TextBox1.Text = "0"
                      f2.Button1.PerformClick()

@@ -1,8 +1,4 @@
 Public Class PianificazioneTests
-    Private Shared Function Messaggio(ByVal f As Form) As Boolean
-        Return f.GetType.Name = "MessageBoxForm"
-    End Function
-
     ' Scrive lo stato e lo applica come Button10: con 'Attivata' carica le tabelle e avvia Timer13.
     Private Shared Sub Attiva(ByVal stato As String)
         Esegui("UPDATE Stato SET situazione = @p0 WHERE ID = 1", stato)

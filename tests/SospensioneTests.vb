@@ -40,7 +40,7 @@ Public Class SospensioneTests
                      My.Forms.Form1.Button4.PerformClick()
                      Dim f6 As Form6 = My.Forms.Form6
                      f6.TextBox1.Text = "-5"
-                     QuandoAperto(Function(f) f.GetType.Name = "MessageBoxForm", Sub(f) f.DialogResult = DialogResult.OK)
+                     QuandoAperto(AddressOf Messaggio, Sub(f) f.DialogResult = DialogResult.OK)
                      Assert.False(f6.ValidateChildren())
                  End Sub)
     End Sub
