@@ -11,7 +11,6 @@ Module Module1
     Friend TempoProcesso, TempoConn As Integer
     Friend iProcesso As Integer
     Dim IdAllarmi(10) As Integer
-    Dim i As Net.NetworkInformation.NetworkInterface
     Friend ConnPersa As Boolean = False
     Friend arrivati, inviati, totale, arrMese, invMese, totMese, giàArrivati, giàInviati As Long
     Dim MBarrivati, MBinviati, MBtotale As Double
@@ -174,11 +173,10 @@ Module Module1
             For Each adapter As System.Net.NetworkInformation.NetworkInterface In nics
                 If adapter.NetworkInterfaceType <> System.Net.NetworkInformation.NetworkInterfaceType.Loopback Then
                     ' Only the first non-loopback adapter that is up is measured.
-                    i = adapter
                     If (adapter.OperationalStatus = System.Net.NetworkInformation.OperationalStatus.Up) Then
                         Form1.Label2.Visible = False
                         Form1.Label3.Visible = True
-                        Dim stats = i.GetIPv4Statistics()
+                        Dim stats = adapter.GetIPv4Statistics()
                         ' Counters are in KB. The adapter figures are cumulative, so the reading
                         ' taken at the last baseline (giàArrivati) is subtracted and whatever was
                         ' already counted for today (prArr) is added back. For example, 5,120,000
@@ -370,7 +368,6 @@ Module Module1
                 Dim nics = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
                 For Each adapter As Net.NetworkInformation.NetworkInterface In nics
                     If adapter.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback Then
-                        i = adapter
                         If adapter.OperationalStatus = Net.NetworkInformation.OperationalStatus.Up Then
                             Form1.Label2.Visible = False
                             Form1.Label3.Visible = True
@@ -426,9 +423,8 @@ Module Module1
                 Dim nics = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
                 For Each adapter As Net.NetworkInformation.NetworkInterface In nics
                     If adapter.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback Then
-                        i = adapter
                         If adapter.OperationalStatus = Net.NetworkInformation.OperationalStatus.Up Then
-                            Dim stats = i.GetIPv4Statistics()
+                            Dim stats = adapter.GetIPv4Statistics()
                             giàArrivati = (stats.BytesReceived \ 1024)
                             giàInviati = (stats.BytesSent \ 1024)
                             Exit For
@@ -615,9 +611,8 @@ Module Module1
                     Dim nics = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
                     For Each adapter As Net.NetworkInformation.NetworkInterface In nics
                         If adapter.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback Then
-                            i = adapter
                             If adapter.OperationalStatus = Net.NetworkInformation.OperationalStatus.Up Then
-                                Dim stats = i.GetIPv4Statistics()
+                                Dim stats = adapter.GetIPv4Statistics()
                                 giàArrivati = (stats.BytesReceived \ 1024)
                                 giàInviati = (stats.BytesSent \ 1024)
                                 Exit For
