@@ -147,7 +147,7 @@ Public Class Form1
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Dim commando As String
-        Dim cmd As Object
+        Dim cmd As SQLiteCommand
         Dim myconnection As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
         myconnection.Open()
         ' Label10 is visible when the schedule is active, so this writes the opposite of the state
@@ -159,7 +159,7 @@ Public Class Form1
         End If
         cmd = New SQLiteCommand(commando, myconnection)
         Try
-            Dim retval As Integer = cmd.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("errore " & ex.Message)
         End Try
@@ -211,17 +211,17 @@ Public Class Form1
                 ' default schedule and never a merge with older rows. The ID 1 row in Inattivita
                 ' is written again with 'mai' for both values.
                 myconnection.Open()
-                Dim cmd As Object = New SQLiteCommand(comando, myconnection)
-                Dim retval As Integer = cmd.ExecuteNonQuery()
+                Dim cmd As New SQLiteCommand(comando, myconnection)
+                cmd.ExecuteNonQuery()
                 comando = "Delete FROM Pianifica"
                 cmd = New SQLiteCommand(comando, myconnection)
-                retval = cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
                 comando = "Delete FROM Inattivita"
                 cmd = New SQLiteCommand(comando, myconnection)
-                retval = cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
                 comando = "INSERT INTO Inattivita (ID, Standby, Hibernate) VALUES " & "(1, 'mai', 'mai')"
                 cmd = New SQLiteCommand(comando, myconnection)
-                retval = cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
                 Dim ora As String = "12.05"
                 Dim Azione As String = "Hibernate"
                 ' The day list is written twice so that one index walks the weekdays twice:
@@ -240,7 +240,7 @@ Public Class Form1
                     End If
                     comando = "INSERT INTO Pianifica (Giorno, Ora, Azione) VALUES " & "('" & giorni(i - 1) & "', '" & ora & "', '" & Azione & "')"
                     cmd = New SQLiteCommand(comando, myconnection)
-                    retval = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 Next i
                 ora = "07.55"
                 ' Here the index is used directly as giorni(a), starting at 1, so the first Lun is
@@ -252,7 +252,7 @@ Public Class Form1
                     End If
                     comando = "INSERT INTO Risvegli (Giorno, Ora) VALUES " & "('" & giorni(a) & "', '" & ora & "')"
                     cmd = New SQLiteCommand(comando, myconnection)
-                    retval = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 Next a
                 myconnection.Close()
             Catch ex As Exception

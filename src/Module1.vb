@@ -239,23 +239,21 @@ Module Module1
             If ds.Tables(0).Rows.Count = 0 Then
                 con.Open()
                 sql = "INSERT INTO ByteInternet (Data, ByteRicevuti, ByteInviati, ByteTotali) VALUES (date(@data), 0, 0, 0)"
-                Dim cmd As Object = New SQLiteCommand(sql, con)
+                Dim cmd As New SQLiteCommand(sql, con)
                 cmd.Parameters.AddWithValue("@data", convertidata(Today))
-                Dim MyRow As Integer
-                MyRow = cmd.ExecuteNonQuery
+                cmd.ExecuteNonQuery()
                 con.Close()
                 'nuovo giorno, se è il caso aggiorno tutto
                 aggSospensioni()
             ElseIf (ds.Tables(0).Rows(0).Item(1) <> arrivati) Or (ds.Tables(0).Rows(0).Item(2) <> inviati) Then
                 con.Open()
                 sql = "UPDATE ByteInternet SET ByteRicevuti = @ric, ByteInviati = @inv, ByteTotali = @tot WHERE Data = date(@data)"
-                Dim cmd As Object = New SQLiteCommand(sql, con)
+                Dim cmd As New SQLiteCommand(sql, con)
                 cmd.Parameters.AddWithValue("@ric", arrivati)
                 cmd.Parameters.AddWithValue("@inv", inviati)
                 cmd.Parameters.AddWithValue("@tot", totale)
                 cmd.Parameters.AddWithValue("@data", convertidata(Today))
-                Dim MyRow As Integer
-                MyRow = cmd.ExecuteNonQuery
+                cmd.ExecuteNonQuery()
                 con.Close()
             End If
         Catch ex As Exception
@@ -353,7 +351,6 @@ Module Module1
         Dim sql As String = "SELECT * FROM ByteInternet WHERE Data = date(@data)"
         Dim da As New SQLiteDataAdapter(sql, con)
         da.SelectCommand.Parameters.AddWithValue("@data", convertidata(Today))
-        Dim cmd As New SQLiteCommand(sql, con)
         Dim ds As New DataSet
         da.Fill(ds, "ByteInternet")
         ' If today's row exists, the counters resume from its stored values. The adapter baseline
@@ -402,10 +399,9 @@ Module Module1
             AggiornanfiIcona(arrivati, inviati, totale)
         Else
             sql = "INSERT INTO ByteInternet (Data, ByteRicevuti, ByteInviati, ByteTotali) VALUES (date(@data), 0, 0, 0)"
-            Dim cmd2 As Object = New SQLiteCommand(sql, con)
-            cmd2.Parameters.AddWithValue("@data", convertidata(Today))
-            Dim MyRow As Integer
-            MyRow = cmd2.ExecuteNonQuery
+            Dim cmd As New SQLiteCommand(sql, con)
+            cmd.Parameters.AddWithValue("@data", convertidata(Today))
+            cmd.ExecuteNonQuery()
         End If
         con.Close()
         ' The period sums and the alarm list must be loaded before ControllaAllarme first runs.
@@ -519,19 +515,17 @@ Module Module1
         End While
         ' The settings row is written only when the period has rolled over.
         If Not DataInizio = ds.Tables(0).Rows(0).Item(1).ToString Then
-            Dim cmd As Object
+            Dim cmd As SQLiteCommand
             sql = "UPDATE Impostazioni SET DataInizio = date(@data)"
             cmd = New SQLiteCommand(sql, con)
             cmd.Parameters.AddWithValue("@data", convertidata(DataInizio))
             con.Open()
-            Dim ris As Integer
-            ris = cmd.ExecuteNonQuery
+            cmd.ExecuteNonQuery()
             con.Close()
         End If
         ' Today is excluded on purpose. ControllaAllarme adds today's live counters to these sums,
         ' so including today would count it twice.
         sql = "SELECT * FROM ByteInternet WHERE Data < date(@oggi) AND Data >= date(@inizio)"
-        Dim cm As New SQLiteCommand(sql, con)
         Dim d As New DataSet
         da = New SQLiteDataAdapter(sql, con)
         da.SelectCommand.Parameters.AddWithValue("@oggi", convertidata(Today))
@@ -593,11 +587,10 @@ Module Module1
                 Oggi = Today
                 èAttivata()
                 sql2 = "INSERT INTO ByteInternet (Data, ByteRicevuti, ByteInviati, ByteTotali) VALUES (date(@data), 0, 0, 0)"
-                Dim cmd As Object = New SQLiteCommand(sql2, con2)
+                Dim cmd As New SQLiteCommand(sql2, con2)
                 cmd.Parameters.AddWithValue("@data", convertidata(Today))
                 con2.Open()
-                Dim MyRow As Integer
-                MyRow = cmd.ExecuteNonQuery
+                cmd.ExecuteNonQuery()
                 con2.Close()
                 ' The period sums now take in yesterday, and the period may roll over.
                 AggiornaTot()
