@@ -267,26 +267,25 @@ Module Module1
 
     Public Sub AggiornanfiIcona(ByVal ric As Long, ByVal inv As Long, ByVal tot As Long)
         Dim testo As String = "Pianifica" & Environment.NewLine
-        Dim ricKB, invKB, totKB As Double
-        ricKB = Math.Round(ric / 1024, 2)
-        invKB = Math.Round(inv / 1024, 2)
-        totKB = Math.Round(tot / 1024, 2)
-        ' Inputs are KB. The rounded values are MB despite their names, and below 1 MB the whole
-        ' KB figure is shown.
-        If ricKB < 1 Then
+        Dim ricMB, invMB, totMB As Double
+        ricMB = Math.Round(ric / 1024, 2)
+        invMB = Math.Round(inv / 1024, 2)
+        totMB = Math.Round(tot / 1024, 2)
+        ' Inputs are KB. Below 1 MB the whole KB figure is shown.
+        If ricMB < 1 Then
             testo += "Dw: " & ric.ToString("n0") & "Kb" & Environment.NewLine
         Else
-            testo += "Dw: " & ricKB.ToString & "Mb" & Environment.NewLine
+            testo += "Dw: " & ricMB.ToString & "Mb" & Environment.NewLine
         End If
-        If invKB < 1 Then
+        If invMB < 1 Then
             testo += "Up: " & inv.ToString("n0") & "Kb" & Environment.NewLine
         Else
-            testo += "Up: " & invKB.ToString & "Mb" & Environment.NewLine
+            testo += "Up: " & invMB.ToString & "Mb" & Environment.NewLine
         End If
-        If totKB < 1 Then
+        If totMB < 1 Then
             testo += "Tot: " & tot.ToString("n0") & "Kb"
         Else
-            testo += "Tot: " & totKB.ToString & "Mb"
+            testo += "Tot: " & totMB.ToString & "Mb"
         End If
         ' NotifyIcon.Text over 63 characters throws in this framework, so the tooltip lines are
         ' kept short.
