@@ -788,11 +788,11 @@ Module Module1
             If HiberDopoStand Then
                 HiberDopoStand = False
                 Hibernate(CalcoloRisveglio())
-                GoTo 17
+                GoTo Fine
             ElseIf Form10.TextBox3.Text = "1" Then
                 Form10.Close()
                 TicksSinceLastInput = 0
-                GoTo 17
+                GoTo Fine
             End If
 
             For Each myRow As DataRow In Pianifica.Tables(0).Rows
@@ -808,11 +808,11 @@ Module Module1
                             Standby(CalcoloRisveglio()) 'stando nel tick delle 14:30 e 20, risveglio sarà alle 14:51 e 20:01
                             'devo calcolare il tempo che mi manca al prossimo risveglio
                             TicksSinceLastInput = 0
-                            GoTo 17
+                            GoTo Fine
                         Case "Hibernate"
                             Hibernate(CalcoloRisveglio())
                             TicksSinceLastInput = 0
-                            GoTo 17
+                            GoTo Fine
                         Case "Spegnimento"
                             'spegnimento
                             Form10.Show()
@@ -821,7 +821,7 @@ Module Module1
                             Form10.Label2.Text = "Spegnimento"
                             Form10.TextBox3.Text = ""
                             TicksSinceLastInput = 0
-                            GoTo 17
+                            GoTo Fine
                     End Select
                 End If
             Next
@@ -829,7 +829,7 @@ Module Module1
             ' if there is none. For example, at 14:10 (850) with an action at 14:30 (870) it
             ' becomes 20.
             minutiMin -= ((Date.Now.Minute + (Date.Now.Hour * 60)))
-            If Blocca Then GoTo 17   'entro qualche secondo da un ripristino dal monitor
+            If Blocca Then GoTo Fine   'entro qualche secondo da un ripristino dal monitor
             'ora che non devo andare in standby all'orario dell'allarme controllo il tempo trascorso senza input e le costrizioni
             If Inattività.Tables(0).Rows(0).Item(1).ToString = "mai" And Inattività.Tables(0).Rows(0).Item(2).ToString = "mai" Then
             Else
@@ -881,7 +881,7 @@ Module Module1
 
 
             End If
-17:
+Fine:
             ControlloTempo = True ' eseguito controllo programma
         Catch ex As Exception
             MsgBox(ex.Message)
