@@ -92,21 +92,21 @@ Module Module1
     Public Sub aggSospensioni()
         Try
             ' OggiDomani gives six characters: today's three-letter code followed by tomorrow's.
-            ' For example, Monday gives "LunMar", so From is "Lun" and To1 is "Mar".
-            Dim From As String = OggiDomani.Substring(0, 3)
-            Dim To1 As String = OggiDomani.Substring(3, 3)
+            ' For example, Monday gives "LunMar", so giornoOggi is "Lun" and giornoDomani is "Mar".
+            Dim giornoOggi As String = OggiDomani.Substring(0, 3)
+            Dim giornoDomani As String = OggiDomani.Substring(3, 3)
             Dim sql As String = "SELECT * FROM Risvegli WHERE giorno = @da OR giorno = @a"
             Dim con As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
             Dim da As New SQLiteDataAdapter(sql, con)
-            da.SelectCommand.Parameters.AddWithValue("@da", From)
-            da.SelectCommand.Parameters.AddWithValue("@a", To1)
+            da.SelectCommand.Parameters.AddWithValue("@da", giornoOggi)
+            da.SelectCommand.Parameters.AddWithValue("@a", giornoDomani)
             Risvegli = New DataSet
             da.Fill(Risvegli, "Risvegli")
             ' 1440 is the number of minutes in a day, so any real "HH:MM" time is smaller.
             Dim minutiMin As Integer = 24 * 60
             Dim oraMin As String = ""
             For Each myRow As DataRow In Risvegli.Tables(0).Rows
-                If myRow(1) = To1 Then
+                If myRow(1) = giornoDomani Then
                     If ((CInt(myRow(2).ToString.Substring(0, 2)) * 60 + CInt(myRow(2).ToString.Substring(3, 2))) < minutiMin) Then
                         oraMin = myRow(2)
                         minutiMin = CInt(myRow(2).ToString.Substring(0, 2)) * 60 + CInt(myRow(2).ToString.Substring(3, 2))
@@ -119,21 +119,21 @@ Module Module1
             ' never runs. Two rows sharing the earliest time both stay.
             Dim MAXLOOP As Integer = Risvegli.Tables(0).Rows.Count - 1
             Dim MA As Integer = Risvegli.Tables(0).Rows.Count - 1
-            For jJr As Integer = 0 To MAXLOOP
-                If (Risvegli.Tables(0).Rows(jJr).Item(1) = To1) Then
-                    If (Risvegli.Tables(0).Rows(jJr).Item(2) = oraMin) Then
+            For j As Integer = 0 To MAXLOOP
+                If (Risvegli.Tables(0).Rows(j).Item(1) = giornoDomani) Then
+                    If (Risvegli.Tables(0).Rows(j).Item(2) = oraMin) Then
                     Else
-                        Risvegli.Tables(0).Rows(jJr).Delete()
+                        Risvegli.Tables(0).Rows(j).Delete()
                         Risvegli.Tables(0).AcceptChanges()
-                        jJr -= 1
+                        j -= 1
                         MA -= 1
                     End If
                 End If
-                If (jJr = MA) Then Exit For
+                If (j = MA) Then Exit For
             Next
             sql = "SELECT * FROM Pianifica WHERE giorno = @da"
             da = New SQLiteDataAdapter(sql, con)
-            da.SelectCommand.Parameters.AddWithValue("@da", From)
+            da.SelectCommand.Parameters.AddWithValue("@da", giornoOggi)
             Pianifica = New DataSet
             da.Fill(Pianifica, "Pianifica")
             sql = "SELECT * FROM Inattivita"
@@ -776,9 +776,6 @@ Module Module1
     Private Sub Timer13_Tick(ByVal sender As Object, _
         ByVal e As System.EventArgs) Handles Timer13.Tick
         Try
-            Dim from1, to2 As String
-            from1 = OggiDomani.Substring(0, 3)
-            to2 = OggiDomani.Substring(3, 3)
             Dim minutiMin As Integer = 24 * 60
             Dim oraMin As String = ""
 
@@ -1057,13 +1054,12 @@ Fine:
     ''' nothing was found. Risvegli must already be loaded by aggSospensioni.
     ''' </summary>
     Public Function CalcoloRisveglio() As Integer
-        Dim From1, to2 As String
+        Dim giornoDomani As String
         Dim MinutiMin As Integer = 24 * 60
         Dim MinutiTom As Integer = 0
-        From1 = OggiDomani.Substring(0, 3)
-        to2 = OggiDomani.Substring(3, 3)
+        giornoDomani = OggiDomani.Substring(3, 3)
         For Each myRow As DataRow In Risvegli.Tables(0).Rows
-            If myRow(1) = to2 Then
+            If myRow(1) = giornoDomani Then
                 MinutiTom = (CInt(myRow(2).ToString.Substring(0, 2)) * 60 + CInt(myRow(2).ToString.Substring(3, 2)))
             ElseIf ((CInt(myRow(2).ToString.Substring(0, 2)) * 60 + CInt(myRow(2).ToString.Substring(3, 2))) < MinutiMin) And ((CInt(myRow(2).ToString.Substring(0, 2)) * 60 + CInt(myRow(2).ToString.Substring(3, 2))) > (Date.Now.Minute + Date.Now.Hour * 60)) Then
                 MinutiMin = (CInt(myRow(2).ToString.Substring(0, 2)) * 60 + CInt(myRow(2).ToString.Substring(3, 2)))
