@@ -284,7 +284,7 @@ Public Class Form1
             SW.WriteLine("True")
             SW.Close()
             monitor = True
-            mona = True
+            MonitorDisattivato = True
         Else
             Dim SW1 As New StreamWriter(Application.StartupPath & "\monitor.txt")
             SW1.WriteLine("False")

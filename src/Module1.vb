@@ -41,7 +41,7 @@ Module Module1
     Friend attivata As Boolean
     Friend Blocca As Boolean
     Dim iblocca As Short
-    Friend mona As Boolean = False
+    Friend MonitorDisattivato As Boolean = False
 
     Public Declare Function GetLastInputInfo Lib "User32.dll" (ByRef plii As LASTINPUTINFO) As Boolean
 
@@ -448,12 +448,12 @@ Module Module1
                 Dim sRead As New StreamReader(Application.StartupPath & "\monitor.txt")
                 ' The first line is converted to Boolean. Text that is not a Boolean or a number
                 ' throws and ends up in the catch below.
-                mona = sRead.ReadLine()
+                MonitorDisattivato = sRead.ReadLine()
                 sRead.Close()
             End If
             ' A true value leaves the traffic loop off, so counters, alarms and idle time are not
             ' updated.
-            If Not mona Then
+            If Not MonitorDisattivato Then
                 Timer11.Start()
             End If
 
