@@ -1,11 +1,8 @@
 Imports System
 Imports System.Runtime.InteropServices
 Imports System.Data
-Imports System.Data.SqlClient
-Imports System.Data.SqlClient.SqlDataAdapter
 Imports System.IO
 Imports System.Data.SQLite
-Imports System.Timers
 
 Public Class Form1
     'numero di MB nel mese
