@@ -143,18 +143,18 @@ Public Class Form1
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Dim commando As String
+        Dim comando As String
         Dim cmd As SQLiteCommand
         Dim myconnection As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
         myconnection.Open()
         ' Label10 is visible when the schedule is active, so this writes the opposite of the state
         ' shown on screen.
         If Label10.Visible = False Then
-            commando = "UPDATE Stato SET situazione = 'Attivata' WHERE ID = 1"
+            comando = "UPDATE Stato SET situazione = 'Attivata' WHERE ID = 1"
         Else
-            commando = "UPDATE Stato SET situazione = 'Disattivata' WHERE ID = 1"
+            comando = "UPDATE Stato SET situazione = 'Disattivata' WHERE ID = 1"
         End If
-        cmd = New SQLiteCommand(commando, myconnection)
+        cmd = New SQLiteCommand(comando, myconnection)
         Try
             cmd.ExecuteNonQuery()
         Catch ex As Exception
@@ -268,8 +268,6 @@ Public Class Form1
         ApriSito()
     End Sub
     Sub ApriSito()
-        Dim myProcess As New Process()
-
         Process.Start("www.softwarehouse.example")
     End Sub
 
