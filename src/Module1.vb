@@ -542,15 +542,14 @@ Module Module1
     End Sub
 
     Public Function convertidata(ByVal data As Date) As String
-        Dim dat As String = data.Year
+        Dim anno As String = data.Year
         Dim mese, gio As String
         mese = data.Month
         gio = data.Day
         ' Pads to two digits so date() parses the value; month 3 and day 5 become "03" and "05".
         If mese.Length = 1 Then mese = "0" + mese
         If gio.Length = 1 Then gio = "0" + gio
-        Dim dat2 As String = dat & "-" & mese & "-" & gio
-        Return dat2
+        Return anno & "-" & mese & "-" & gio
     End Function
 
     Public Sub Timer12_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer12.Tick
@@ -558,21 +557,19 @@ Module Module1
 
     Public Sub Timer16_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer16.Tick
         'riavviare programma
-        Dim Filename As String
-        Filename = Application.StartupPath & Path.DirectorySeparatorChar & "Pianifica.exe"
-        Process.Start(Filename)
+        Process.Start(Application.StartupPath & Path.DirectorySeparatorChar & "Pianifica.exe")
         Application.Exit()
     End Sub
 
     Private Sub Timer11_Tick(ByVal sender As Object, _
            ByVal e As System.EventArgs) Handles Timer11.Tick
         Try
-            Dim con2 As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
-            Dim sql2 As String
-            sql2 = "SELECT * FROM ByteInternet"
-            Dim da2 As New SQLiteDataAdapter(sql2, con2)
+            Dim con As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\PianificaDB.s3db")
+            Dim sql As String
+            sql = "SELECT * FROM ByteInternet"
+            Dim da As New SQLiteDataAdapter(sql, con)
             Dim ds As New DataSet
-            da2.Fill(ds, "ByteInternet")
+            da.Fill(ds, "ByteInternet")
             ' This takes the last row returned as the most recent day. It compares only the text
             ' before the first space of the two culture-formatted dates.
             Dim ult As String = ds.Tables(0).Rows(ds.Tables(0).Rows.Count - 1).Item(0).ToString
@@ -585,12 +582,12 @@ Module Module1
                 'nuovo giorno
                 Oggi = Today
                 èAttivata()
-                sql2 = "INSERT INTO ByteInternet (Data, ByteRicevuti, ByteInviati, ByteTotali) VALUES (date(@data), 0, 0, 0)"
-                Dim cmd As New SQLiteCommand(sql2, con2)
+                sql = "INSERT INTO ByteInternet (Data, ByteRicevuti, ByteInviati, ByteTotali) VALUES (date(@data), 0, 0, 0)"
+                Dim cmd As New SQLiteCommand(sql, con)
                 cmd.Parameters.AddWithValue("@data", convertidata(Today))
-                con2.Open()
+                con.Open()
                 cmd.ExecuteNonQuery()
-                con2.Close()
+                con.Close()
                 ' The period sums now take in yesterday, and the period may roll over.
                 AggiornaTot()
                 prArr = 0
@@ -614,10 +611,9 @@ Module Module1
                 End If
                 AggiornanfiIcona(arrivati, inviati, totale)
             End If
-            Dim nomeform As String = "Form10"
             ' Checking OpenForms first avoids touching the Form10 default instance, which would
             ' create the form.
-            If VerificaFormAperto(nomeform) Then
+            If VerificaFormAperto("Form10") Then
                 ' TextBox3 holding "1" is taken as the signal to close Form10 and restart the idle
                 ' count.
                 If Form10.TextBox3.Text = "1" Then
@@ -1088,18 +1084,16 @@ Fine:
         Dim di As DirectoryInfo
         Dim fi As FileInfo
         'Add file sizes.
-        Dim return1 As Long
+        Dim lunghezza As Long
         ' Sizes are in bytes and summed recursively. An unreadable subfolder throws, and nothing
         ' here catches it.
-        Dim D1 As DirectoryInfo() = d.GetDirectories
-        For Each di In D1
-            return1 += GetDirectoryLength(di)
+        For Each di In d.GetDirectories
+            lunghezza += GetDirectoryLength(di)
         Next di
-        Dim fis As FileInfo() = d.GetFiles
-        For Each fi In fis
-            return1 += fi.Length
+        For Each fi In d.GetFiles
+            lunghezza += fi.Length
         Next fi
-        GetDirectoryLength = return1
+        GetDirectoryLength = lunghezza
     End Function
     ''' <summary>
     ''' Separators become "/" and every part must be numeric. An AM/PM marker or an empty part makes
