@@ -703,7 +703,6 @@ Module Module1
                         If attivata Then Timer13.Start()
                         Timer14.Stop()
                         ProcessoEsaminato = ""
-                    Else
                     End If
                 Else
                     memtemp = MemoriaProcesso
@@ -757,13 +756,11 @@ Module Module1
                             If attivata Then Timer13.Start()
                             Timer14.Stop()
                             download = False
-                        Else
                         End If
                     Else
                         DimensioniIniziali = GetDirectoryLength(d)
                         iDownload = 0
                     End If
-                Else
                 End If
             End If
         End If
@@ -832,7 +829,6 @@ Module Module1
                     ' factor 60.
                     If (CInt(Inattività.Tables(0).Rows(0).Item(2)) * 60 <= TicksSinceLastInput) Then
                         Hibernate(CalcoloRisveglio())
-                    Else
                     End If
                 ElseIf Inattività.Tables(0).Rows(0).Item(2).ToString = "mai" Then
                     ' Standby only. With no scheduled action left today, sleep until the next wake
