@@ -71,7 +71,6 @@ Module NumericBox
     ''' </summary>
     ''' <param name="sender">TextBox</param>
     Friend Function TextBoxToNumericDispose(ByRef sender As TextBox) As Boolean
-        Dim tag As New NumericBox.stTxtNum
         Try
 
             RemoveHandler sender.KeyDown, AddressOf KeyDown
@@ -98,13 +97,11 @@ Module NumericBox
     '''  cursor key  (supportati solo su keydown evt)
     ''' edit key (supportati su keydown evt)</remarks>
     Private Sub KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        Dim x As System.Windows.Forms.Keys
         Dim tag As New NumericBox.stTxtNum
         dic.TryGetValue(CStr(sender.name), tag)
-        x = e.KeyCode
         ' intercept event and handle it to forbid not numeric key
         ' number range from VirtKeys 048 to 057 (or 096 to 105 on numerickeypad)
-        Select Case x
+        Select Case e.KeyCode
             ' KeyCode carries no modifiers, so a digit key is accepted whatever the Shift state.
             Case Keys.NumPad0 To Keys.NumPad9, Keys.D0 To Keys.D9
                 e.SuppressKeyPress = False
@@ -131,8 +128,6 @@ Module NumericBox
                 ' suppress any other keyboard hit
                 e.SuppressKeyPress = True
         End Select
-
-        tag = New NumericBox.stTxtNum
     End Sub
 
 
