@@ -64,7 +64,7 @@ Module Module1
         Public cbSize As Integer
         Public dwTime As Integer
     End Structure
-    Friend TicksSinceLastInput As Long = 0
+    Friend SecondiDaUltimoInput As Long = 0
 
     Public Sub èAttivata()
         Dim ds As New DataSet
@@ -304,7 +304,7 @@ Module Module1
         mnuCont1.Text = "Apri &Pianifica"
         mnuContSep0.Text = "-"
         mnuContEsci.Text = "&Esci"
-        TicksSinceLastInput = 0
+        SecondiDaUltimoInput = 0
         MenuContestuale.MenuItems.AddRange(New MenuItem() {mnuCont1, mnuContSep0, mnuContEsci})
         nfiIcona.ContextMenu = MenuContestuale
         Oggi = Today
@@ -618,7 +618,7 @@ Module Module1
                 ' count.
                 If Form10.TextBox3.Text = "1" Then
                     Form10.Close()
-                    TicksSinceLastInput = 0
+                    SecondiDaUltimoInput = 0
                 End If
             End If
             If ConnectionState.ConnessioneInternet Then
@@ -631,7 +631,7 @@ Module Module1
             GetLastInputInfo(lii)
             ' Both values are milliseconds since boot, so the difference divided by 1000 is idle
             ' seconds, rounded when stored in a Long. For example, 125400 ms gives 125.
-            TicksSinceLastInput = (Environment.TickCount - lii.dwTime) / 1000
+            SecondiDaUltimoInput = (Environment.TickCount - lii.dwTime) / 1000
 
         Catch ex As Exception
             Timer11.Stop()
@@ -781,7 +781,7 @@ Module Module1
                 GoTo Fine
             ElseIf Form10.TextBox3.Text = "1" Then
                 Form10.Close()
-                TicksSinceLastInput = 0
+                SecondiDaUltimoInput = 0
                 GoTo Fine
             End If
 
@@ -797,11 +797,11 @@ Module Module1
                         Case "Stanby"
                             Standby(CalcoloRisveglio()) 'stando nel tick delle 14:30 e 20, risveglio sarà alle 14:51 e 20:01
                             'devo calcolare il tempo che mi manca al prossimo risveglio
-                            TicksSinceLastInput = 0
+                            SecondiDaUltimoInput = 0
                             GoTo Fine
                         Case "Hibernate"
                             Hibernate(CalcoloRisveglio())
-                            TicksSinceLastInput = 0
+                            SecondiDaUltimoInput = 0
                             GoTo Fine
                         Case "Spegnimento"
                             'spegnimento
@@ -810,7 +810,7 @@ Module Module1
                             Form10.TextBox2.Text = "0"
                             Form10.Label2.Text = "Spegnimento"
                             Form10.TextBox3.Text = ""
-                            TicksSinceLastInput = 0
+                            SecondiDaUltimoInput = 0
                             GoTo Fine
                     End Select
                 End If
@@ -825,9 +825,9 @@ Module Module1
             Else
                 'niente costrizioni sullo stanby
                 If Inattività.Tables(0).Rows(0).Item(1).ToString = "mai" Then
-                    ' The stored limits are minutes and TicksSinceLastInput is seconds, hence the
+                    ' The stored limits are minutes and SecondiDaUltimoInput is seconds, hence the
                     ' factor 60.
-                    If (CInt(Inattività.Tables(0).Rows(0).Item(2)) * 60 <= TicksSinceLastInput) Then
+                    If (CInt(Inattività.Tables(0).Rows(0).Item(2)) * 60 <= SecondiDaUltimoInput) Then
                         Hibernate(CalcoloRisveglio())
                     End If
                 ElseIf Inattività.Tables(0).Rows(0).Item(2).ToString = "mai" Then
@@ -835,7 +835,7 @@ Module Module1
                     ' time. Otherwise wake 2 minutes before the action unless a wake time comes
                     ' sooner. For example, an action in 20 minutes and a wake time in 30 gives
                     ' Standby(18). CalcoloRisveglio's 0 (no wake time) is never the sooner one.
-                    If (CInt(Inattività.Tables(0).Rows(0).Item(1)) * 60 <= TicksSinceLastInput) Then
+                    If (CInt(Inattività.Tables(0).Rows(0).Item(1)) * 60 <= SecondiDaUltimoInput) Then
                         If (oraMin = "") Then
                             Standby(CalcoloRisveglio())
                         ElseIf (CalcoloRisveglio() > 0) And (CalcoloRisveglio() <= (minutiMin - 2)) Then
@@ -853,7 +853,7 @@ Module Module1
                     ' the gap minus 2 and set HiberDopoStand, so the first tick after resume
                     ' hibernates. For example, limits of 10 and 40 with a wake time in 90 minutes
                     ' gives Standby(28). With no wake time (0) the standby is followed by hibernate.
-                    If (CInt(Inattività.Tables(0).Rows(0).Item(1)) * 60 <= TicksSinceLastInput) Then
+                    If (CInt(Inattività.Tables(0).Rows(0).Item(1)) * 60 <= SecondiDaUltimoInput) Then
                         'sono passati tutti i minimi per andare in standby
                         If CalcoloRisveglio() > 0 And CalcoloRisveglio() < CInt(Inattività.Tables(0).Rows(0).Item(2)) - CInt(Inattività.Tables(0).Rows(0).Item(1)) Then
 
@@ -1014,7 +1014,7 @@ Fine:
     Public Sub Standby(ByVal tempo As Integer)
         Try
             Process.Start(Application.StartupPath & "\Eseg\MuoviMouse.exe")
-            TicksSinceLastInput = 0
+            SecondiDaUltimoInput = 0
             ' Blocca makes Timer13 skip the idle rules until Timer15 has counted three ticks,
             ' about 60 s at 20000 ms.
             Blocca = True : iblocca = 0
@@ -1031,7 +1031,7 @@ Fine:
 
     Public Sub Hibernate(ByVal tempo As Integer)
         Process.Start(Application.StartupPath & "\Eseg\MuoviMouse.exe")
-        TicksSinceLastInput = 0
+        SecondiDaUltimoInput = 0
         Blocca = True : iblocca = 0
         Form10.Show()
         Form10.TextBox1.Text = tempo

@@ -89,9 +89,9 @@ Public Class AvvioTests
                      CambioGiorno()
                      Timer11.Interval = 200
                      Timer11.Start()
-                     Assert.True(Attendi(Function() TicksSinceLastInput >= 2))
+                     Assert.True(Attendi(Function() SecondiDaUltimoInput >= 2))
                      Process.Start("xdotool", "mousemove_relative 5 5").WaitForExit()
-                     Assert.True(Attendi(Function() TicksSinceLastInput = 0, 3))
+                     Assert.True(Attendi(Function() SecondiDaUltimoInput = 0, 3))
                      Timer11.Stop()
                  End Sub)
     End Sub

@@ -42,7 +42,7 @@ Public Class PianificazioneTests
                      My.Forms.Form7.TextBox1.Text = "5"
                      My.Forms.Form7.Button1.PerformClick()
                      Blocca = False
-                     TicksSinceLastInput = 600
+                     SecondiDaUltimoInput = 600
                      Timer13.Interval = 100
                      Dim fatto As Boolean = Attendi(Function() My.Forms.Form10.Label2.Text = "Standby")
                      Dim modo As String = My.Forms.Form10.TextBox2.Text
@@ -51,7 +51,7 @@ Public Class PianificazioneTests
                      Esegui("UPDATE Inattivita SET Hibernate = '20'")
                      aggSospensioni()
                      Blocca = False
-                     TicksSinceLastInput = 600
+                     SecondiDaUltimoInput = 600
                      Dim poiHibernate As Boolean = Attendi(Function() My.Forms.Form10.Label2.Text = "Hibernate")
                      Attiva("Disattivata")
                      Esegui("UPDATE Inattivita SET Standby = 'mai', Hibernate = 'mai'")
